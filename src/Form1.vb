@@ -978,7 +978,16 @@ Public Class Form1
 
     Private Sub FormFade(ByVal FType As Object)
         'FType = "in" or "out"
-
+        Dim i As Integer
+        For i = 0 To 10
+            If FType = "in" Then
+                Me.Opacity = i / 10
+            ElseIf FType = "out" Then
+                Me.Opacity = 1 - i / 10
+            End If
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(20)
+        Next
     End Sub
 
     Private Sub btnSweep_Cyc_Click(sender As Object, e As EventArgs) Handles btnSweep_Cyc.Click
