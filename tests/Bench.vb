@@ -50,6 +50,12 @@ Public Class Bench
         Form.btnOpen.PerformClick()
     End Sub
 
+    ''' <summary>Sends a typed command from the (hidden) command panel, as its Send button does.</summary>
+    Public Sub Type(ByVal sCmd As String)
+        Form.comCMD.Text = sCmd
+        Raise(Form.btnSend, "Click")
+    End Sub
+
     ''' <summary>The lines that the stand-in logged, after a moment for its log to arrive.</summary>
     Public Function Log() As List(Of String)
         Threading.Thread.Sleep(300)
