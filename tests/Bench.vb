@@ -70,24 +70,32 @@ Public Class Bench
                               Nothing, {If(e, EventArgs.Empty).GetType}, Nothing).Invoke(ctl, {If(e, EventArgs.Empty)})
     End Sub
 
+    ''' <summary>Runs an action while a timer on this thread calls onTick, as the program's waits let it.</summary>
+    Public Shared Sub Watching(ByVal action As Action, ByVal onTick As Action)
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub() onTick()
+        tmr.Start()
+        Try
+            action()
+        Finally
+            tmr.Dispose()
+        End Try
+    End Sub
+
     ''' <summary>
-    ''' Runs an action while a timer on this thread hands each modal window it opens (MsgBox, file
-    ''' dialog) to onModal, or closes it; gives the titles of those windows.
+    ''' Runs an action while each modal window that it opens (MsgBox, file dialog) is handed to
+    ''' onModal, or closed; gives the titles of those windows.
     ''' </summary>
     Public Function WhileModal(ByVal action As Action, Optional ByVal onModal As Action(Of Form) = Nothing) As List(Of String)
         Dim lstSeen As New List(Of String)
-        Dim tmr As New Timer With {.Interval = 200}
-        AddHandler tmr.Tick, Sub()
-                                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                     If f IsNot Form AndAlso f.Modal Then
-                                         lstSeen.Add(f.Text)
-                                         If onModal Is Nothing Then f.Close() Else onModal(f)
-                                     End If
-                                 Next
-                             End Sub
-        tmr.Start()
-        action()
-        tmr.Dispose()
+        Watching(action, Sub()
+                             For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                 If f IsNot Form AndAlso f.Modal AndAlso f.Visible Then
+                                     lstSeen.Add(f.Text)
+                                     If onModal Is Nothing Then f.Close() Else onModal(f)
+                                 End If
+                             Next
+                         End Sub)
         Return lstSeen
     End Function
 

@@ -51,6 +51,7 @@ Public Class PortTests
             Assert.True(PortOpen(b))
             b.Form.Close()
             Assert.False(PortOpen(b))
+            Assert.Equal(0.0, b.Form.Opacity)
         End Using
     End Sub
 End Class
