@@ -13,8 +13,8 @@ Public Class Bench
     Private ReadOnly lstReceived As New List(Of String)
 
     Public Sub New()
-        Dim sConfig As String = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)).Parent.Name
-        Dim sLaser As String = Path.Combine(Root, "stubs", "Laser", "bin", sConfig, "net48", "Laser.exe")
+        Dim dirOut As New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory.TrimEnd("/"c)) 'tests/bin/CONFIG/net48
+        Dim sLaser As String = Path.Combine(dirOut.Parent.Parent.Parent.Parent.FullName, "stubs", "Laser", "bin", dirOut.Parent.Name, "net48", "Laser.exe")
         Dim psi As New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & Port & " EXEC:""mono " & sLaser & """")
         psi.UseShellExecute = False
         psi.RedirectStandardError = True
@@ -33,16 +33,6 @@ Public Class Bench
         Form = New Form1
         Form.Show()
     End Sub
-
-    Public Shared ReadOnly Property Root As String
-        Get
-            Dim dir As DirectoryInfo = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
-            While Not Directory.Exists(Path.Combine(dir.FullName, "stubs"))
-                dir = dir.Parent
-            End While
-            Return dir.FullName
-        End Get
-    End Property
 
     ''' <summary>Picks the port from ComPort and clicks Open, as a user does.</summary>
     Public Sub Open()
