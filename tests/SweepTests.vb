@@ -43,7 +43,7 @@ Public Class SweepTests
             Assert.InRange(sw.ElapsedMilliseconds, 1500, 6000)
             Assert.True(b.Form.btnSweep.Enabled)
             Assert.False(b.Form.btnAbort.Enabled)
-            Assert.InRange(CDbl(b.Form.cobWave.Text), 1528.5, 1532)
+            Assert.InRange(Double.Parse(b.Form.cobWave.Text, Globalization.CultureInfo.InvariantCulture), 1528.5, 1532)
             Assert.Contains("received: SWEEP:ABORT", b.Log)
         End Using
     End Sub
