@@ -129,7 +129,7 @@ Public Class Form1
         '获得开始时间 
         Dim sDateTime As DateTime = DateTime.Now
         Try
-            GMWrite(serP, str)
+            If Not GMWrite(serP, str) Then Return ""
         Catch ex As Exception
             Return ""
         End Try
@@ -138,8 +138,9 @@ Public Class Form1
         Try
             strResult = ""
             Do
+                recvd = strResult.Length
                 strResult += serP.ReadExisting()
-                txtBox.AppendText(strResult)
+                txtBox.AppendText(strResult.Substring(recvd))
                 If strResult.Contains(">") Then
                     Exit Do
                 End If
@@ -168,7 +169,7 @@ Public Class Form1
         '获得开始时间 
         Dim sDateTime As DateTime = DateTime.Now
         Try
-            GMWrite(serP, str)
+            If Not GMWrite(serP, str) Then Return ""
         Catch ex As Exception
             Return ""
         End Try
@@ -182,8 +183,9 @@ Public Class Form1
                 If strResult.Contains(">") Then
                     Exit Do
                 End If
+                recvd = strResult.Length
                 strResult += serP.ReadExisting()
-                txtBox.AppendText(strResult)
+                txtBox.AppendText(strResult.Substring(recvd))
                 '检测到发送完成
                 If (strResult.Equals(".")) Then       '发送完成后发返回值里有个小数点“.”，此时把读到的小数点指令给替换掉，更新参数时一起更新
                     strResult = ""
@@ -211,11 +213,12 @@ Public Class Form1
 
     ''' <summary>
     ''' Sends str and waits until a chunk containing "&gt;" arrives, the port closes, or bAbort is
-    ''' set during a sweep. The return value is only the chunk in which "&gt;" arrived, not the
-    ''' whole reply, because strResult is cleared after each chunk is shown.
+    ''' set during a sweep. Each chunk is shown once and strResult is cleared after it; strReply
+    ''' keeps the whole reply, which is returned when "&gt;" arrives.
     ''' </summary>
     Public Function WriteThenRead(ByRef serP As IO.Ports.SerialPort, ByRef str As String, Optional ByRef txtBox As System.Windows.Forms.RichTextBox = Nothing) As String
         Dim strResult As String = ""
+        Dim strReply As String = ""
         Dim recvd As Integer = 0
         Try
             Do
@@ -231,7 +234,7 @@ Public Class Form1
 
         Dim sDateTime As DateTime = DateTime.Now '获得开始时间
         Try
-            GMWrite(serP, str)
+            If Not GMWrite(serP, str) Then Return ""
         Catch ex As Exception
             Return ""
         End Try
@@ -252,12 +255,13 @@ Public Class Form1
                 End If
                 strResult = serP.ReadExisting()
                 strResultPoints += strResult
+                strReply += strResult
                 If strResult.Contains(">") Then
                     Dim eDateTime As DateTime = DateTime.Now '获得结束时间 
                     txtBox.AppendText(strResult)
                     txtBox.AppendText("Time:" + (eDateTime - sDateTime).Hours.ToString + " h " + (eDateTime - sDateTime).Minutes.ToString + " m " + (eDateTime - sDateTime).Seconds.ToString + " s " + (eDateTime - sDateTime).Milliseconds.ToString + " ms")
                     txtBox.AppendText(vbCrLf)
-                    Return strResult
+                    Return strReply
                 End If
                 If (Object.ReferenceEquals(txtBox, Nothing)) Then
 
@@ -631,14 +635,14 @@ Public Class Form1
             btnSet2Min.Enabled = False
             Cmd = CMD_FREQ_SET_VAL.Replace("$VAL", "MIN")
             txtResult.AppendText("【Send:】 " + Cmd + vbCrLf)
-            btnSet2Min.Enabled = True
             WriteThenRead(serPPM, Cmd, txtResult)
+            btnSet2Min.Enabled = True
         ElseIf Object.ReferenceEquals(sender, btnSetMax1) Then
             btnSetMax1.Enabled = False
             Cmd = CMD_WAVE__SET_VAL.Replace("$VAL", "MAX")
             txtResult.AppendText("【Send:】 " + Cmd + vbCrLf)
-            btnSetMax1.Enabled = True
             WriteThenRead(serPPM, Cmd, txtResult)
+            btnSetMax1.Enabled = True
         ElseIf Object.ReferenceEquals(sender, btnSetMin1) Then
             btnSetMin1.Enabled = False
             Cmd = CMD_WAVE__SET_VAL.Replace("$VAL", "MIN")
@@ -719,6 +723,7 @@ Public Class Form1
     End Sub
 
     Private Sub Sweep()
+        bAbort = False
         btnSweep.Enabled = False
         btnAbort.Enabled = True
         Dim Cmd As String = CMD_INITIATE
@@ -917,7 +922,7 @@ Public Class Form1
     End Sub
 
     Private Sub btnSendCmds_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendCmds.Click
-        If serPPM.IsOpen = False Then
+        If serPPM.IsOpen = False Or sPath Is Nothing Then
             Exit Sub
         End If
 

@@ -71,6 +71,10 @@ Public Class HiddenPanelTests
     <Fact>
     Public Sub CommandFileNeedsItsNameAndAnOpenPort()
         Using b As New Bench
+            b.Open()
+            Assert.Empty(b.WhileModal(Sub() Bench.Raise(b.Form.btnSendCmds, "Click"))) 'no file chosen yet
+            b.Form.btnOpen.PerformClick()
+            Dim intSent As Integer = b.Log.Count
             Dim sOther As String = Path.Combine(Path.GetDirectoryName(sCalFile), "calibration.txt")
             File.Copy(sCalFile, sOther, True)
             b.WhileModal(Sub() Bench.Raise(b.Form.btnFile, "Click"), Sub(dlg) Choose(dlg, sOther))
@@ -78,7 +82,7 @@ Public Class HiddenPanelTests
 
             b.WhileModal(Sub() Bench.Raise(b.Form.btnFile, "Click"), Sub(dlg) Choose(dlg, sCalFile))
             Assert.Empty(b.WhileModal(Sub() Bench.Raise(b.Form.btnSendCmds, "Click")))
-            Assert.Empty(b.Log)
+            Assert.Equal(intSent, b.Log.Count)
         End Using
     End Sub
 

@@ -10,7 +10,10 @@ Public Class SettingTests
                                         "SOURCE:FREQUENCY:OFFSET -2.5"}
                 b.Type(sCmd)
             Next
+            Bench.Raise(f.btnCls, "Click")
             f.btnUpdate.PerformClick()
+            'Each answer, though it arrives in pieces, stands once in the log.
+            Assert.Single(Text.RegularExpressions.Regex.Matches(f.txtResult.Text, "195000\.0"))
             Assert.Equal({"195000.0", "196585.0", "191560.0", "1537.397", "1565.000", "1525.000", "10.00"},
                          {f.comFreq.Text, f.lblFreqMax1.Text, f.lblFreqMin1.Text, f.cobWave.Text, f.lblWaveMax1.Text, f.lblWaveMin1.Text, f.lblPower1.Text})
             Assert.True(f.rdoLaserStateOn.Checked)

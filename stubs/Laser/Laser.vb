@@ -47,7 +47,7 @@ Module Laser
         Do
             Dim n As Integer = objIn.Read(bytBuf, 0, bytBuf.Length)
             If n <= 0 Then Exit Do
-            'The answers to all lines of one read go out in one write.
+            'The answers to all lines of one read go out together.
             Dim sbReply As New StringBuilder
             SyncLock objLock
                 For i As Integer = 0 To n - 1
@@ -69,8 +69,15 @@ Module Laser
         Loop
     End Sub
 
+    'An answer goes out before its prompt, a moment apart, so that the program reads them in two pieces as a serial line may deliver them.
     Private Sub Send(ByVal sText As String)
         If sText = "" Then Exit Sub
+        Dim intPrompt As Integer = sText.IndexOf(">"c)
+        If intPrompt > 0 Then
+            Send(sText.Substring(0, intPrompt))
+            Thread.Sleep(10)
+            sText = sText.Substring(intPrompt)
+        End If
         SyncLock objLock
             Dim bytText() As Byte = Encoding.ASCII.GetBytes(sText)
             objOut.Write(bytText, 0, bytText.Length)
