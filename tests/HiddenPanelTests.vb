@@ -54,6 +54,8 @@ Public Class HiddenPanelTests
     Public Sub CommandFileIsListedAndUploaded()
         Using b As New Bench
             b.Open()
+            'Mono's dialog refuses Open while the folder that it last showed is gone, so it starts in the data folder.
+            b.Form.dlgFile.InitialDirectory = Path.GetDirectoryName(sCalFile)
             b.WhileModal(Sub() Bench.Raise(b.Form.btnFile, "Click"), Sub(dlg) Choose(dlg, sCalFile))
             Assert.Equal(6, b.Form.cobFile.Items.Count)
             Assert.Equal("0    191560.0    10.00", b.Form.cobFile.Items(0))
@@ -77,6 +79,7 @@ Public Class HiddenPanelTests
             Dim intSent As Integer = b.Log.Count
             Dim sOther As String = Path.Combine(Path.GetDirectoryName(sCalFile), "calibration.txt")
             File.Copy(sCalFile, sOther, True)
+            b.Form.dlgFile.InitialDirectory = Path.GetDirectoryName(sCalFile)
             b.WhileModal(Sub() Bench.Raise(b.Form.btnFile, "Click"), Sub(dlg) Choose(dlg, sOther))
             Assert.Empty(b.Form.cobFile.Items)
 
