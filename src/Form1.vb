@@ -219,7 +219,6 @@ Public Class Form1
     Public Function WriteThenRead(ByRef serP As IO.Ports.SerialPort, ByRef str As String, Optional ByRef txtBox As System.Windows.Forms.RichTextBox = Nothing) As String
         Dim strResult As String = ""
         Dim strReply As String = ""
-        Dim recvd As Integer = 0
         Try
             Do
                 ' Drains whatever is still buffered from earlier commands, so an old ">" cannot
@@ -303,8 +302,7 @@ Public Class Form1
     End Function
 
     Private Sub btnSend_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSend.Click
-        Dim PreStr As String = System.DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss.fff") + ">>" + vbTab
-        Dim sCMD As String = Me.comCMD.Text.ToString.Trim
+        Dim sCMD As String = Me.comCMD.Text.Trim
         ' Any text containing INITIATE or ABORT is routed through Sweep or Abort so that buttons,
         ' timer and bAbort are set as for the button clicks.
         If sCMD.Contains(CMD_INITIATE) Then
@@ -393,72 +391,55 @@ Public Class Form1
         Dim sDisplay As String
         Try
             RecordeTheCmd(CMD_FREQ)
-            Dim Result1 As String = (WriteThenWait1(serPPM, CMD_FREQ, txtResult))
-            Dim SFREQ_GET_VAL As String = Result1.Replace(">", "")
+            Dim SFREQ_GET_VAL As String = WriteThenWait1(serPPM, CMD_FREQ, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_FREQ_GET_MAX)
-            Dim Result2 As String = (WriteThenWait1(serPPM, CMD_FREQ_GET_MAX, txtResult))
-            Dim SFREQ_GET_MAX As String = Result2.Replace(">", "")
+            Dim SFREQ_GET_MAX As String = WriteThenWait1(serPPM, CMD_FREQ_GET_MAX, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_FREQ_GET_MIN)
-            Dim Result3 As String = (WriteThenWait1(serPPM, CMD_FREQ_GET_MIN, txtResult))
-            Dim SFREQ_GET_MIN As String = Result3.Replace(">", "")
+            Dim SFREQ_GET_MIN As String = WriteThenWait1(serPPM, CMD_FREQ_GET_MIN, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_WAVE)
-            Dim Result4 As String = (WriteThenWait1(serPPM, CMD_WAVE, txtResult))
-            Dim SWAVE_GET_VAL As String = Result4.Replace(">", "")
+            Dim SWAVE_GET_VAL As String = WriteThenWait1(serPPM, CMD_WAVE, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_WAVE_GET_MAX)
-            Dim Result5 As String = (WriteThenWait1(serPPM, CMD_WAVE_GET_MAX, txtResult))
-            Dim SWAVE_GET_MAX As String = Result5.Replace(">", "")
+            Dim SWAVE_GET_MAX As String = WriteThenWait1(serPPM, CMD_WAVE_GET_MAX, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_WAVE__GET_MIN)
-            Dim Result6 As String = (WriteThenWait1(serPPM, CMD_WAVE__GET_MIN, txtResult))
-            Dim SWAVE_GET_MIN As String = Result6.Replace(">", "")
+            Dim SWAVE_GET_MIN As String = WriteThenWait1(serPPM, CMD_WAVE__GET_MIN, txtResult).Replace(">", "")
             '==============================================================================================================
             RecordeTheCmd(CMD_POWER)
-            Dim Result7 As String = (WriteThenWait1(serPPM, CMD_POWER, txtResult))
-            Dim SPOWER_GET_VAL As String = Result7.Replace(">", "")
+            Dim SPOWER_GET_VAL As String = WriteThenWait1(serPPM, CMD_POWER, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_STATE)
-            Dim Result8 As String = (WriteThenWait1(serPPM, CMD_STATE, txtResult))
-            Dim SSTATE_GET_VAL As String = Result8.Replace(">", "")
+            Dim SSTATE_GET_VAL As String = WriteThenWait1(serPPM, CMD_STATE, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_START)
-            Dim Result9 As String = (WriteThenWait1(serPPM, CMD_START, txtResult))
-            Dim SSWEEP_FREQ_START_VAL As String = Result9.Replace(">", "")
+            Dim SSWEEP_FREQ_START_VAL As String = WriteThenWait1(serPPM, CMD_START, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_STOP)
-            Dim Result10 As String = (WriteThenWait1(serPPM, CMD_STOP, txtResult))
-            Dim SSWEEP_FREQ_STOP_VAL As String = Result10.Replace(">", "")
+            Dim SSWEEP_FREQ_STOP_VAL As String = WriteThenWait1(serPPM, CMD_STOP, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_STEP)
-            Dim Result11 As String = (WriteThenWait1(serPPM, CMD_STEP, txtResult))
-            Dim SSWEEP_FREQ_STEP_VAL As String = Result11.Replace(">", "")
+            Dim SSWEEP_FREQ_STEP_VAL As String = WriteThenWait1(serPPM, CMD_STEP, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_PAUSE)
-            Dim Result12 As String = (WriteThenWait1(serPPM, CMD_PAUSE, txtResult))
-            Dim PAUSE_VAL As String = Result12.Replace(">", "")
+            Dim PAUSE_VAL As String = WriteThenWait1(serPPM, CMD_PAUSE, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_PULSE_PAUSE)
-            Dim Result13 As String = (WriteThenWait1(serPPM, CMD_PULSE_PAUSE, txtResult))
-            Dim PAUSE_PULSE_VAL As String = Result13.Replace(">", "")
+            Dim PAUSE_PULSE_VAL As String = WriteThenWait1(serPPM, CMD_PULSE_PAUSE, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_SWEEP_START)
-            Dim Result14 As String = (WriteThenWait1(serPPM, CMD_SWEEP_START, txtResult))
-            Dim SWEEP_START_VAL As String = Result14.Replace(">", "")
+            Dim SWEEP_START_VAL As String = WriteThenWait1(serPPM, CMD_SWEEP_START, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_SWEEP_STOP)
-            Dim Result15 As String = (WriteThenWait1(serPPM, CMD_SWEEP_STOP, txtResult))
-            Dim SWEEP_STOP_VAL As String = Result15.Replace(">", "")
+            Dim SWEEP_STOP_VAL As String = WriteThenWait1(serPPM, CMD_SWEEP_STOP, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_SWEEP_STEP)
-            Dim Result16 As String = (WriteThenWait1(serPPM, CMD_SWEEP_STEP, txtResult))
-            Dim SWEEP_STEP_VAL As String = Result16.Replace(">", "")
+            Dim SWEEP_STEP_VAL As String = WriteThenWait1(serPPM, CMD_SWEEP_STEP, txtResult).Replace(">", "")
 
             RecordeTheCmd(CMD_SWEEP_MODE)
-            Dim Result17 As String = (WriteThenWait1(serPPM, CMD_SWEEP_MODE, txtResult))
-            Dim SWEEP_MODE_VAL As String = Result17.Replace(">", "")
+            Dim SWEEP_MODE_VAL As String = WriteThenWait1(serPPM, CMD_SWEEP_MODE, txtResult).Replace(">", "")
 
             cobWaveStart.Text = SWEEP_START_VAL
             cobWaveStop.Text = SWEEP_STOP_VAL
@@ -511,8 +492,7 @@ Public Class Form1
             'Set frequency offset
             '====================================================================================================================
             '先获取单位
-            Dim Result18 As String = (WriteThenWait1(serPPM, CMD_DISPLAY, txtResult))
-            sDisplay = Result18.Replace(">", "")
+            sDisplay = WriteThenWait1(serPPM, CMD_DISPLAY, txtResult).Replace(">", "")
             RecordeTheCmd(CMD_FREQ_GET_OFFSET)
             temp = sDisplay.Split(",")
 
@@ -529,8 +509,7 @@ Public Class Form1
             ' intDU 1 reads the frequency offset and enables only its controls. Otherwise only the
             ' wavelength offset controls are enabled.
             If intDU = 1 Then
-                Dim Result19 As String = (WriteThenWait1(serPPM, CMD_FREQ_GET_OFFSET, txtResult))
-                Dim SFREQ_GET_OFFSET As String = Result19.Replace(">", "")
+                Dim SFREQ_GET_OFFSET As String = WriteThenWait1(serPPM, CMD_FREQ_GET_OFFSET, txtResult).Replace(">", "")
                 RecordeTheCmd(CMD_FREQ_GET_OFFSET)
                 comOffSetFreq.Text = Format(Double.Parse(SFREQ_GET_OFFSET), "F1")
                 comOffSetFreq.Enabled = True
@@ -538,8 +517,7 @@ Public Class Form1
                 comOffSetWave.Enabled = False
                 btnOffSetWave.Enabled = False
             Else
-                Dim Result20 As String = (WriteThenWait1(serPPM, CMD_WAVE_GET_OFFSET, txtResult))
-                Dim SWAVE_GET_OFFSET As String = Result20.Replace(">", "")
+                Dim SWAVE_GET_OFFSET As String = WriteThenWait1(serPPM, CMD_WAVE_GET_OFFSET, txtResult).Replace(">", "")
                 RecordeTheCmd(CMD_WAVE_GET_OFFSET)
                 comOffSetWave.Text = Format(Double.Parse(SWAVE_GET_OFFSET), "F4")
                 comOffSetFreq.Enabled = False
@@ -563,9 +541,9 @@ Public Class Form1
         Dim iBR As Integer
         Dim sResult As String
         If btnOpen.Text.Equals("Open") Then
-            sPort = Me.cobPort.Text.ToString.Trim 'remove redundant blank characters
+            sPort = Me.cobPort.Text.Trim 'remove redundant blank characters
             Try
-                iBR = Integer.Parse(Me.cobBR.Text.ToString.Trim)
+                iBR = Integer.Parse(Me.cobBR.Text.Trim)
             Catch ex As Exception
                 MsgBox("the format of baudrate you input is not correct")
                 Exit Sub
@@ -934,7 +912,6 @@ Public Class Form1
         ' a trailing CR LF yields a final element holding only LF. Each element is sent as it is,
         ' one command per element.
         Dim arr As String() = sr.ReadToEnd.Split(Microsoft.VisualBasic.vbCr) '将字符串整体放入字符串数组列表中
-        Dim rcvd As Integer = 0
         Dim recvStr As String = ""
 
         ' The device has to answer the CALDATA command, with its "?" removed, with a reply
