@@ -319,19 +319,19 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' StopBits 1 and Parity 0 are One and None. PortName cannot be changed on an open port, so
-    ''' calling this while serP is open ends in the Catch and reports failure.
+    ''' PortName cannot be changed on an open port, so calling this while serP is open ends in the
+    ''' Catch and reports failure.
     ''' </summary>
     Public Function Open(ByRef serP As System.IO.Ports.SerialPort, ByVal sCom As String, Optional ByVal iBR As Integer = 9600) As String
         Try
             With serP
                 .PortName = sCom
                 .BaudRate = iBR
-                .StopBits = 1
+                .StopBits = IO.Ports.StopBits.One
                 .DataBits = 8
                 .ReadTimeout = 3000
                 .WriteTimeout = 3000
-                .Parity = 0 'should match the PPM setup
+                .Parity = IO.Ports.Parity.None 'should match the PPM setup
                 ' 1048576 bytes is 1 MiB, set before Open.
                 .ReadBufferSize = 1048576 'Set Input-Buffer-Size
                 If Not .IsOpen Then '如果端口已经打开则不打开端口
@@ -857,15 +857,15 @@ Public Class Form1
 
     Private Sub comCMD_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles comCMD.KeyPress
         ' Enter in the command box sends it, just like the Send button.
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then Me.btnSend.PerformClick()
+        If e.KeyChar = ControlChars.Cr Then Me.btnSend.PerformClick()
     End Sub
 
     Private Sub comFreq_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles comFreq.KeyPress
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then Me.btnSetFreq.PerformClick()
+        If e.KeyChar = ControlChars.Cr Then Me.btnSetFreq.PerformClick()
     End Sub
 
     Private Sub cobWave_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cobWave.KeyPress
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then Me.Button1.PerformClick()
+        If e.KeyChar = ControlChars.Cr Then Me.Button1.PerformClick()
     End Sub
     'file has some variables like the "Format" from PPM Manual, and no annotations. it has a header and the command must be displayed in first column, seperated by tab.
     Private Sub AddItemsFromFile(ByVal sPath As String)
