@@ -60,7 +60,7 @@ Partial Class Form1
         Me.btnSetMin1 = New System.Windows.Forms.Button()
         Me.btnSetMax1 = New System.Windows.Forms.Button()
         Me.Label6 = New System.Windows.Forms.Label()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnSetWave = New System.Windows.Forms.Button()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.cobWave = New System.Windows.Forms.ComboBox()
         Me.GroupBox3 = New System.Windows.Forms.GroupBox()
@@ -468,7 +468,7 @@ Partial Class Form1
         Me.gpWave.Controls.Add(Me.btnSetMin1)
         Me.gpWave.Controls.Add(Me.btnSetMax1)
         Me.gpWave.Controls.Add(Me.Label6)
-        Me.gpWave.Controls.Add(Me.Button1)
+        Me.gpWave.Controls.Add(Me.btnSetWave)
         Me.gpWave.Controls.Add(Me.Label7)
         Me.gpWave.Controls.Add(Me.cobWave)
         Me.gpWave.Location = New System.Drawing.Point(496, 109)
@@ -562,16 +562,16 @@ Partial Class Form1
         Me.Label6.TabIndex = 15
         Me.Label6.Text = "Min:"
         '
-        'Button1
+        'btnSetWave
         '
-        Me.Button1.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1.Location = New System.Drawing.Point(302, 21)
-        Me.Button1.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(127, 50)
-        Me.Button1.TabIndex = 13
-        Me.Button1.Text = "Set Value"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnSetWave.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnSetWave.Location = New System.Drawing.Point(302, 21)
+        Me.btnSetWave.Margin = New System.Windows.Forms.Padding(4, 3, 4, 3)
+        Me.btnSetWave.Name = "btnSetWave"
+        Me.btnSetWave.Size = New System.Drawing.Size(127, 50)
+        Me.btnSetWave.TabIndex = 13
+        Me.btnSetWave.Text = "Set Value"
+        Me.btnSetWave.UseVisualStyleBackColor = True
         '
         'Label7
         '
@@ -1196,7 +1196,7 @@ Partial Class Form1
     Friend WithEvents btnSetMin1 As System.Windows.Forms.Button
     Friend WithEvents btnSetMax1 As System.Windows.Forms.Button
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnSetWave As System.Windows.Forms.Button
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents cobWave As System.Windows.Forms.ComboBox
     Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox

@@ -21,8 +21,8 @@ Public Class Form1
 
 #Region "部分字段定义"
     Dim serPPM As New System.IO.Ports.SerialPort 'add new SerialPort object
-    Dim objLastLaserSender As Object = Nothing 'Save last sender object from control events(Laser setting)
-    Dim objWaveSender As Object = Nothing 'Save last sender object from ontrol events(Wavelength or frequnces setting)
+    Dim objOutputSender As Object = Nothing 'Save last sender object from control events(Sweep output setting)
+    Dim objStateSender As Object = Nothing 'Save last sender object from control events(Laser state setting)
     Dim sMaxFreq As String = ""
     Dim sMinFreq As String = ""
     Dim sMaxWave As String = ""
@@ -39,9 +39,8 @@ Public Class Form1
     Private Const CMD_FREQ_SET_VAL As String = "SOURCE:FREQUENCY $VAL"
     Private Const CMD_WAVE As String = "SOURCE:WAVELENGTH ?"
     Private Const CMD_WAVE_GET_MAX As String = "SOURCE:WAVELENGTH ?MAX"
-    Private Const CMD_WAVE__GET_MIN As String = "SOURCE:WAVELENGTH ?MIN"
+    Private Const CMD_WAVE_GET_MIN As String = "SOURCE:WAVELENGTH ?MIN"
     Private Const CMD_WAVE_SET_VAL As String = "SOURCE:WAVELENGTH  $VAL"
-    Private Const CMD_WAVE__SET_VAL As String = "SOURCE:WAVELENGTH  $VAL"
     Private Const CMD_POWER As String = "SOURCE:POWER ?"
     Private Const CMD_STATE As String = "SOURCE:STATE ?"
     Private Const CMD_STATE_ON As String = "SOURCE:STATE ON"
@@ -405,8 +404,8 @@ Public Class Form1
             RecordeTheCmd(CMD_WAVE_GET_MAX)
             Dim SWAVE_GET_MAX As String = WriteThenWait1(serPPM, CMD_WAVE_GET_MAX, txtResult).Replace(">", "")
 
-            RecordeTheCmd(CMD_WAVE__GET_MIN)
-            Dim SWAVE_GET_MIN As String = WriteThenWait1(serPPM, CMD_WAVE__GET_MIN, txtResult).Replace(">", "")
+            RecordeTheCmd(CMD_WAVE_GET_MIN)
+            Dim SWAVE_GET_MIN As String = WriteThenWait1(serPPM, CMD_WAVE_GET_MIN, txtResult).Replace(">", "")
             '==============================================================================================================
             RecordeTheCmd(CMD_POWER)
             Dim SPOWER_GET_VAL As String = WriteThenWait1(serPPM, CMD_POWER, txtResult).Replace(">", "")
@@ -617,13 +616,13 @@ Public Class Form1
             btnSet2Min.Enabled = True
         ElseIf Object.ReferenceEquals(sender, btnSetMax1) Then
             btnSetMax1.Enabled = False
-            Cmd = CMD_WAVE__SET_VAL.Replace("$VAL", "MAX")
+            Cmd = CMD_WAVE_SET_VAL.Replace("$VAL", "MAX")
             txtResult.AppendText("【Send:】 " + Cmd + vbCrLf)
             WriteThenRead(serPPM, Cmd, txtResult)
             btnSetMax1.Enabled = True
         ElseIf Object.ReferenceEquals(sender, btnSetMin1) Then
             btnSetMin1.Enabled = False
-            Cmd = CMD_WAVE__SET_VAL.Replace("$VAL", "MIN")
+            Cmd = CMD_WAVE_SET_VAL.Replace("$VAL", "MIN")
             txtResult.AppendText("【Send:】 " + Cmd + vbCrLf)
             WriteThenRead(serPPM, Cmd, txtResult)
             btnSetMin1.Enabled = True
@@ -636,13 +635,13 @@ Public Class Form1
     End Sub
 
     Private Sub rdoLaserStateOn_CheckedChanged(sender As Object, e As EventArgs) Handles rdoLaserStateOn.CheckedChanged
-        ' A repeat event from the same control as the last one is ignored. objWaveSender is shared
+        ' A repeat event from the same control as the last one is ignored. objStateSender is shared
         ' with rdoLaserStateOff_Click, so only a change of control sends a command. The Checked
         ' assignments below raise CheckedChanged again and land here.
-        If Object.ReferenceEquals(sender, objWaveSender) Then
+        If Object.ReferenceEquals(sender, objStateSender) Then
             Exit Sub
         Else
-            objWaveSender = sender     'Keep the pre-sender obj in the event
+            objStateSender = sender     'Keep the pre-sender obj in the event
             Dim Cmd As String = CMD_STATE_ON
             txtResult.AppendText("【Send:】 " + Cmd + vbCrLf)
             WriteThenRead(serPPM, Cmd, txtResult)
@@ -654,10 +653,10 @@ Public Class Form1
     End Sub
 
     Private Sub rdoLaserStateOff_Click(sender As Object, e As EventArgs) Handles rdoLaserStateOff.Click
-        If Object.ReferenceEquals(sender, objWaveSender) Then
+        If Object.ReferenceEquals(sender, objStateSender) Then
             Exit Sub
         Else
-            objWaveSender = sender     'Keep the pre-sender obj in the event
+            objStateSender = sender     'Keep the pre-sender obj in the event
             Dim Cmd As String = CMD_STATE_OFF
             txtResult.AppendText("【Send:】 " + Cmd + vbCrLf)
             WriteThenRead(serPPM, Cmd, txtResult)
@@ -670,12 +669,12 @@ Public Class Form1
 
     Private Sub rdoOutputOn_CheckedChanged(sender As Object, e As EventArgs) Handles rdoOutputOn.CheckedChanged
 
-        ' objLastLaserSender plays the same role for the two output buttons, so only a change of
+        ' objOutputSender plays the same role for the two output buttons, so only a change of
         ' control sends a command.
-        If Object.ReferenceEquals(sender, objLastLaserSender) Then
+        If Object.ReferenceEquals(sender, objOutputSender) Then
             Exit Sub
         Else
-            objLastLaserSender = sender     'Keep the pre-sender obj in the event
+            objOutputSender = sender     'Keep the pre-sender obj in the event
             Dim Cmd As String = CMD_OUTPUT_ON
             txtResult.AppendText("【Send:】 " + Cmd + vbCrLf)
             WriteThenRead(serPPM, Cmd, txtResult)
@@ -688,10 +687,10 @@ Public Class Form1
     Private Sub rdoOutputOff_CheckedChanged(sender As Object, e As EventArgs) Handles rdoOutputOff.CheckedChanged
         'Cmd should send according to the checkstate and the selected method.
 
-        If Object.ReferenceEquals(sender, objLastLaserSender) Then
+        If Object.ReferenceEquals(sender, objOutputSender) Then
             Exit Sub
         Else
-            objLastLaserSender = sender     'Keep the pre-sender obj in the event
+            objOutputSender = sender     'Keep the pre-sender obj in the event
             Dim Cmd As String = CMD_OUTPUT_OFF
             txtResult.AppendText("【Send:】 " + Cmd + vbCrLf)
             WriteThenRead(serPPM, Cmd, txtResult)
@@ -781,14 +780,14 @@ Public Class Form1
             lblSweep.Text = "0/0"
         End If
 
-        Dim intMode2, intMode1 As Integer
+        Dim intScanMode, intModeType As Integer
         Dim Cmd As String
-        intMode2 = cobScanMode.SelectedIndex
-        intMode1 = cobModeType.SelectedIndex
+        intScanMode = cobScanMode.SelectedIndex
+        intModeType = cobModeType.SelectedIndex
 
         ' The order is type then scan, which is the reverse of how Init reads it back. Example:
         ' MODE 1 and Wave send "SWEEP:MODE 1,1".
-        Cmd = CMD_SWEEP_SET_MODE.Replace("$VAL", intMode1.ToString + "," + intMode2.ToString)
+        Cmd = CMD_SWEEP_SET_MODE.Replace("$VAL", intModeType.ToString + "," + intScanMode.ToString)
         RecordeTheCmd(Cmd)
         WriteThenRead(serPPM, Cmd, txtResult)
 
@@ -836,7 +835,7 @@ Public Class Form1
         btnUpdate.PerformClick()
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub btnSetWave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetWave.Click
         Dim Cmd As String = CMD_WAVE_SET_VAL.Replace("$VAL", Me.cobWave.Text.Trim)
         RecordeTheCmd(Cmd)
         WriteThenRead(serPPM, Cmd, txtResult).Replace(">", "")
@@ -865,7 +864,7 @@ Public Class Form1
     End Sub
 
     Private Sub cobWave_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cobWave.KeyPress
-        If e.KeyChar = ControlChars.Cr Then Me.Button1.PerformClick()
+        If e.KeyChar = ControlChars.Cr Then Me.btnSetWave.PerformClick()
     End Sub
     'file has some variables like the "Format" from PPM Manual, and no annotations. it has a header and the command must be displayed in first column, seperated by tab.
     Private Sub AddItemsFromFile(ByVal sPath As String)

@@ -47,7 +47,7 @@ Public Class SettingTests
         Using b As New Bench
             b.Open()
             b.Form.cobWave.Text = "1550"
-            b.Form.Button1.PerformClick()
+            b.Form.btnSetWave.PerformClick()
             Assert.Equal("1550.000", b.Form.cobWave.Text)
             Assert.Equal("193414.5", b.Form.comFreq.Text)
             b.Form.btnSetMax1.PerformClick()
